@@ -84,20 +84,21 @@ Public Class FormTests
 
     <Fact>
     Public Sub StartOpensTheWindowWithTheSampleAndTheDefaults()
-        Dim visible = False
+        ' Read once the program's own start has shown the window
         Dim seen As String() = Nothing
         Using timer As New Timer With {.Interval = 200}
             AddHandler timer.Tick, Sub()
+                                       form = Application.OpenForms.OfType(Of frmEquationComposerApplication)().SingleOrDefault()
+                                       If form Is Nothing OrElse Not form.Visible Then
+                                           Return
+                                       End If
                                        timer.Stop()
-                                       form = Application.OpenForms.OfType(Of frmEquationComposerApplication)().Single()
-                                       visible = form.Visible
                                        seen = OptionControls().Concat({form.txtOptionsfile.Text}).ToArray()
                                        form.Close()
                                    End Sub
             timer.Start()
             Global.EquationComposerApplication.My.MyProject.Application.Run({})
         End Using
-        Assert.True(visible)
         Assert.StartsWith("<math>", seen(1))
         Assert.Contains("<mi>&pi;</mi>", seen(1))
         Assert.Equal({folder & "\alviren.lic", "black", "white", "24", "96", "Times New Roman", folder, "img", "gif", "normal", ""}, seen.Where(Function(value, index) index <> 1))
