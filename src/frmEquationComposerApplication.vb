@@ -119,19 +119,19 @@ Public Class frmEquationComposerApplication
         picPreview.SizeMode = PictureBoxSizeMode.AutoSize
     End Sub
 
-    ' Generate the image file and show it in the preview box
-    Private Sub generateImage()
+    ' Generate the image file and show it in the preview box; True once the file is written
+    Private Function generateImage() As Boolean
         ' ArgumentException must be caught before Exception. Its text comes from setOptions
         ' itself; other errors come from the SDK, whose message is fetched and then cleared.
         Try
             setOptions()
         Catch ex As ArgumentException
             MsgBox("Problem setting options: " & Environment.NewLine & ex.Message)
-            Exit Sub
+            Return False
         Catch ex As Exception
             MsgBox("Problem setting options: " + Environment.NewLine + ec.GetLastMessage())
             ec.ClearLastMessage()
-            Exit Sub
+            Return False
         End Try
 
         Try
@@ -139,7 +139,7 @@ Public Class frmEquationComposerApplication
         Catch ex As Exception
             MsgBox("Equation image could not be generated:" + Environment.NewLine + ec.GetLastMessage())
             ec.ClearLastMessage()
-            Exit Sub
+            Return False
         End Try
 
         Try
@@ -167,7 +167,7 @@ Public Class frmEquationComposerApplication
         Catch ex As Exception
             MsgBox("Could not display generated image:" + Environment.NewLine + ec.GetLastMessage())
             ec.ClearLastMessage()
-            Exit Sub
+            Return True
         End Try
 
         ' The SDK can leave warnings even after a successful generate. They are shown unless
@@ -176,7 +176,8 @@ Public Class frmEquationComposerApplication
             MsgBox(ec.GetLastMessage())
             ec.ClearLastMessage()
         End If
-    End Sub
+        Return True
+    End Function
 
     ' Pass the values of the controls on to the Equation Composer object
     Private Sub setOptions()
@@ -436,12 +437,16 @@ Public Class frmEquationComposerApplication
             cboDPI.Text = ec.GetDPI()
             cboBasefont.Text = ec.GetBaseFont()
             txtFontconfig.Text = ec.GetFontConfig()
+            cboFontconfig.Checked = txtFontconfig.Text <> ""
             txtFontinfo.Text = ec.GetFontInfo()
+            cboFontinfo.Checked = txtFontinfo.Text <> ""
             txtFontencodingsdir.Text = ec.GetFontEncodingsDir()
+            cboFontencodingsdir.Checked = txtFontencodingsdir.Text <> ""
             txtImagefolder.Text = ec.GetImageFolder()
             txtImagename.Text = ec.GetImageName()
             cboImagetype.SelectedItem = ec.GetImageType()
             txtLogfile.Text = ec.GetLogFile()
+            cboLogfile.Checked = txtLogfile.Text <> ""
             cboVerbosity.SelectedItem = ec.GetVerbosity()
         Catch ex As Exception
             MsgBox("Problem getting equation composer parameters:" + Environment.NewLine + ec.GetLastMessage())
@@ -480,8 +485,12 @@ Public Class frmEquationComposerApplication
 
     Private Sub cmdGenerateImageFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGenerateImageFile.Click
         Cursor.Current = Cursors.WaitCursor
-        generateImage()
+        Dim saved = generateImage()
         Cursor.Current = Cursors.Arrow
+        If Not saved Then
+            txtStatus.Text = ""
+            Exit Sub
+        End If
 
         ' The same path rule as generateImage; keep the two in step.
         Dim imageName = ec.GetImageName()
@@ -508,12 +517,12 @@ Public Class frmEquationComposerApplication
             Exit Sub
         End Try
 
-        imageData = ec.GenerateImageData()
-        ' The stream is left open because GDI+ needs the source stream for as long as the Image
-        ' built from it is used.
-        imageStream = New System.IO.MemoryStream(imageData)
-
         Try
+            imageData = ec.GenerateImageData()
+            ' The stream is left open because GDI+ needs the source stream for as long as the Image
+            ' built from it is used.
+            imageStream = New System.IO.MemoryStream(imageData)
+
             picPreview.Image = Image.FromStream(imageStream)
             ' The 3D border marks an in-memory preview; file previews use no border.
             picPreview.BorderStyle = BorderStyle.Fixed3D

@@ -158,6 +158,11 @@ Public Class FormTests
         Assert.True(form.picPreview.Visible)
         Assert.Equal("", form.txtStatus.Text)
         Assert.False(File.Exists(folder & "/img.gif"))
+
+        ' An image too large to draw is reported in a box.
+        form.txtPointsize.Text = "10000"
+        Click(form.cmdGenerateImageData)
+        Assert.StartsWith("Problem getting equation image data:", boxes.Single())
     End Sub
 
     <Fact>
@@ -191,6 +196,8 @@ Public Class FormTests
         form.cboBasefont.Text = "Arial"
         form.txtImagename.Text = "saved"
         form.cboImagetype.SelectedItem = "png"
+        form.cboLogfile.Checked = True
+        form.txtLogfile.Text = folder & "/log.txt"
         Click(form.cmdSaveOptions)
         Dim saved = OptionControls()
 
@@ -205,9 +212,14 @@ Public Class FormTests
         form.txtImagename.Text = "changed"
         form.cboImagetype.SelectedItem = "gif"
         form.cboVerbosity.SelectedItem = "debug"
+        form.cboLogfile.Checked = False
         Click(form.cmdReadOptions)
         Assert.Equal(saved, OptionControls())
         Assert.Empty(boxes)
+
+        ' The log file read back is kept by the next generate.
+        Click(form.cmdGenerateImageFile)
+        Assert.Equal(folder & "/log.txt", Engine().GetLogFile())
 
         ' A file that cannot be read is named, and the controls stay as they were.
         form.txtOptionsfile.Text = folder & "/missing.xml"
