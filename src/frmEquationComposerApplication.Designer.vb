@@ -48,16 +48,16 @@ Partial Class frmEquationComposerApplication
         Me.txtMathMLStatus = New System.Windows.Forms.TextBox
         Me.cmdLoadMathMLFile = New System.Windows.Forms.Button
         Me.Panel2 = New System.Windows.Forms.Panel
-        Me.cboFontconfig = New System.Windows.Forms.CheckBox
-        Me.cboFontinfo = New System.Windows.Forms.CheckBox
+        Me.chkFontconfig = New System.Windows.Forms.CheckBox
+        Me.chkFontinfo = New System.Windows.Forms.CheckBox
         Me.txtFontencodingsdir = New System.Windows.Forms.TextBox
-        Me.cboFontencodingsdir = New System.Windows.Forms.CheckBox
+        Me.chkFontencodingsdir = New System.Windows.Forms.CheckBox
         Me.txtFontinfo = New System.Windows.Forms.TextBox
         Me.txtFontconfig = New System.Windows.Forms.TextBox
         Me.Panel3 = New System.Windows.Forms.Panel
-        Me.txtVerbosity = New System.Windows.Forms.Label
+        Me.lblVerbosity = New System.Windows.Forms.Label
         Me.cboVerbosity = New System.Windows.Forms.ComboBox
-        Me.cboLogfile = New System.Windows.Forms.CheckBox
+        Me.chkLogfile = New System.Windows.Forms.CheckBox
         Me.txtLogfile = New System.Windows.Forms.TextBox
         Me.txtImagefolder = New System.Windows.Forms.TextBox
         Me.lblImagefolder = New System.Windows.Forms.Label
@@ -351,10 +351,10 @@ Partial Class frmEquationComposerApplication
         '
         Me.Panel2.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel2.Controls.Add(Me.cboFontconfig)
-        Me.Panel2.Controls.Add(Me.cboFontinfo)
+        Me.Panel2.Controls.Add(Me.chkFontconfig)
+        Me.Panel2.Controls.Add(Me.chkFontinfo)
         Me.Panel2.Controls.Add(Me.txtFontencodingsdir)
-        Me.Panel2.Controls.Add(Me.cboFontencodingsdir)
+        Me.Panel2.Controls.Add(Me.chkFontencodingsdir)
         Me.Panel2.Controls.Add(Me.txtFontinfo)
         Me.Panel2.Controls.Add(Me.txtFontconfig)
         Me.Panel2.Controls.Add(Me.cboDPI)
@@ -372,33 +372,33 @@ Partial Class frmEquationComposerApplication
         Me.Panel2.Size = New System.Drawing.Size(307, 275)
         Me.Panel2.TabIndex = 8
         '
-        'cboFontconfig
+        'chkFontconfig
         '
-        Me.cboFontconfig.AutoSize = True
-        Me.cboFontconfig.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.cboFontconfig.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        Me.cboFontconfig.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cboFontconfig.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cboFontconfig.Location = New System.Drawing.Point(10, 179)
-        Me.cboFontconfig.Name = "cboFontconfig"
-        Me.cboFontconfig.Size = New System.Drawing.Size(103, 20)
-        Me.cboFontconfig.TabIndex = 14
-        Me.cboFontconfig.Text = "Font config"
-        Me.cboFontconfig.UseVisualStyleBackColor = False
+        Me.chkFontconfig.AutoSize = True
+        Me.chkFontconfig.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.chkFontconfig.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.chkFontconfig.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkFontconfig.ForeColor = System.Drawing.Color.SteelBlue
+        Me.chkFontconfig.Location = New System.Drawing.Point(10, 179)
+        Me.chkFontconfig.Name = "chkFontconfig"
+        Me.chkFontconfig.Size = New System.Drawing.Size(103, 20)
+        Me.chkFontconfig.TabIndex = 14
+        Me.chkFontconfig.Text = "Font config"
+        Me.chkFontconfig.UseVisualStyleBackColor = False
         '
-        'cboFontinfo
+        'chkFontinfo
         '
-        Me.cboFontinfo.AutoSize = True
-        Me.cboFontinfo.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.cboFontinfo.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        Me.cboFontinfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cboFontinfo.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cboFontinfo.Location = New System.Drawing.Point(10, 211)
-        Me.cboFontinfo.Name = "cboFontinfo"
-        Me.cboFontinfo.Size = New System.Drawing.Size(86, 20)
-        Me.cboFontinfo.TabIndex = 16
-        Me.cboFontinfo.Text = "Font info"
-        Me.cboFontinfo.UseVisualStyleBackColor = False
+        Me.chkFontinfo.AutoSize = True
+        Me.chkFontinfo.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.chkFontinfo.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.chkFontinfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkFontinfo.ForeColor = System.Drawing.Color.SteelBlue
+        Me.chkFontinfo.Location = New System.Drawing.Point(10, 211)
+        Me.chkFontinfo.Name = "chkFontinfo"
+        Me.chkFontinfo.Size = New System.Drawing.Size(86, 20)
+        Me.chkFontinfo.TabIndex = 16
+        Me.chkFontinfo.Text = "Font info"
+        Me.chkFontinfo.UseVisualStyleBackColor = False
         '
         'txtFontencodingsdir
         '
@@ -407,19 +407,19 @@ Partial Class frmEquationComposerApplication
         Me.txtFontencodingsdir.Size = New System.Drawing.Size(145, 20)
         Me.txtFontencodingsdir.TabIndex = 19
         '
-        'cboFontencodingsdir
+        'chkFontencodingsdir
         '
-        Me.cboFontencodingsdir.AutoSize = True
-        Me.cboFontencodingsdir.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.cboFontencodingsdir.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        Me.cboFontencodingsdir.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cboFontencodingsdir.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cboFontencodingsdir.Location = New System.Drawing.Point(10, 243)
-        Me.cboFontencodingsdir.Name = "cboFontencodingsdir"
-        Me.cboFontencodingsdir.Size = New System.Drawing.Size(133, 20)
-        Me.cboFontencodingsdir.TabIndex = 18
-        Me.cboFontencodingsdir.Text = "Font encodings"
-        Me.cboFontencodingsdir.UseVisualStyleBackColor = False
+        Me.chkFontencodingsdir.AutoSize = True
+        Me.chkFontencodingsdir.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.chkFontencodingsdir.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.chkFontencodingsdir.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkFontencodingsdir.ForeColor = System.Drawing.Color.SteelBlue
+        Me.chkFontencodingsdir.Location = New System.Drawing.Point(10, 243)
+        Me.chkFontencodingsdir.Name = "chkFontencodingsdir"
+        Me.chkFontencodingsdir.Size = New System.Drawing.Size(133, 20)
+        Me.chkFontencodingsdir.TabIndex = 18
+        Me.chkFontencodingsdir.Text = "Font encodings"
+        Me.chkFontencodingsdir.UseVisualStyleBackColor = False
         '
         'txtFontinfo
         '
@@ -440,9 +440,9 @@ Partial Class frmEquationComposerApplication
         Me.Panel3.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Panel3.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel3.Controls.Add(Me.txtVerbosity)
+        Me.Panel3.Controls.Add(Me.lblVerbosity)
         Me.Panel3.Controls.Add(Me.cboVerbosity)
-        Me.Panel3.Controls.Add(Me.cboLogfile)
+        Me.Panel3.Controls.Add(Me.chkLogfile)
         Me.Panel3.Controls.Add(Me.txtLogfile)
         Me.Panel3.Controls.Add(Me.txtImagefolder)
         Me.Panel3.Controls.Add(Me.lblImagefolder)
@@ -455,16 +455,16 @@ Partial Class frmEquationComposerApplication
         Me.Panel3.Size = New System.Drawing.Size(306, 176)
         Me.Panel3.TabIndex = 20
         '
-        'txtVerbosity
+        'lblVerbosity
         '
-        Me.txtVerbosity.AutoSize = True
-        Me.txtVerbosity.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtVerbosity.ForeColor = System.Drawing.Color.SteelBlue
-        Me.txtVerbosity.Location = New System.Drawing.Point(10, 143)
-        Me.txtVerbosity.Name = "txtVerbosity"
-        Me.txtVerbosity.Size = New System.Drawing.Size(74, 16)
-        Me.txtVerbosity.TabIndex = 99
-        Me.txtVerbosity.Text = "Verbosity"
+        Me.lblVerbosity.AutoSize = True
+        Me.lblVerbosity.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblVerbosity.ForeColor = System.Drawing.Color.SteelBlue
+        Me.lblVerbosity.Location = New System.Drawing.Point(10, 143)
+        Me.lblVerbosity.Name = "lblVerbosity"
+        Me.lblVerbosity.Size = New System.Drawing.Size(74, 16)
+        Me.lblVerbosity.TabIndex = 99
+        Me.lblVerbosity.Text = "Verbosity"
         '
         'cboVerbosity
         '
@@ -476,19 +476,19 @@ Partial Class frmEquationComposerApplication
         Me.cboVerbosity.Size = New System.Drawing.Size(145, 21)
         Me.cboVerbosity.TabIndex = 26
         '
-        'cboLogfile
+        'chkLogfile
         '
-        Me.cboLogfile.AutoSize = True
-        Me.cboLogfile.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.cboLogfile.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        Me.cboLogfile.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cboLogfile.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cboLogfile.Location = New System.Drawing.Point(10, 111)
-        Me.cboLogfile.Name = "cboLogfile"
-        Me.cboLogfile.Size = New System.Drawing.Size(78, 20)
-        Me.cboLogfile.TabIndex = 24
-        Me.cboLogfile.Text = "Log file"
-        Me.cboLogfile.UseVisualStyleBackColor = False
+        Me.chkLogfile.AutoSize = True
+        Me.chkLogfile.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.chkLogfile.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.chkLogfile.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkLogfile.ForeColor = System.Drawing.Color.SteelBlue
+        Me.chkLogfile.Location = New System.Drawing.Point(10, 111)
+        Me.chkLogfile.Name = "chkLogfile"
+        Me.chkLogfile.Size = New System.Drawing.Size(78, 20)
+        Me.chkLogfile.TabIndex = 24
+        Me.chkLogfile.Text = "Log file"
+        Me.chkLogfile.UseVisualStyleBackColor = False
         '
         'txtLogfile
         '
@@ -903,11 +903,11 @@ Partial Class frmEquationComposerApplication
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents txtMathMLStatus As System.Windows.Forms.TextBox
     Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
-    Friend WithEvents cboLogfile As System.Windows.Forms.CheckBox
-    Friend WithEvents cboFontconfig As System.Windows.Forms.CheckBox
-    Friend WithEvents cboFontinfo As System.Windows.Forms.CheckBox
-    Friend WithEvents cboFontencodingsdir As System.Windows.Forms.CheckBox
-    Friend WithEvents txtVerbosity As System.Windows.Forms.Label
+    Friend WithEvents chkLogfile As System.Windows.Forms.CheckBox
+    Friend WithEvents chkFontconfig As System.Windows.Forms.CheckBox
+    Friend WithEvents chkFontinfo As System.Windows.Forms.CheckBox
+    Friend WithEvents chkFontencodingsdir As System.Windows.Forms.CheckBox
+    Friend WithEvents lblVerbosity As System.Windows.Forms.Label
     Friend WithEvents cboVerbosity As System.Windows.Forms.ComboBox
     Friend WithEvents cmdGenerateImageData As System.Windows.Forms.Button
     Friend WithEvents TextBox4 As System.Windows.Forms.TextBox

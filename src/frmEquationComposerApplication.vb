@@ -202,7 +202,7 @@ Public Class frmEquationComposerApplication
 
         ' When the box is unchecked, an empty string is still passed because ec keeps the previous
         ' log file between calls. A failure while clearing it is ignored without a message.
-        If cboLogfile.Checked Then
+        If chkLogfile.Checked Then
             Try
                 ec.SetLogFile(txtLogfile.Text)
             Catch ex As Exception
@@ -334,7 +334,7 @@ Public Class frmEquationComposerApplication
 
         ' The font fields follow the log file rule: unchecked means an empty string is sent so
         ' that an earlier value in ec is cleared.
-        If cboFontconfig.Checked Then
+        If chkFontconfig.Checked Then
             Try
                 ec.SetFontConfig(txtFontconfig.Text)
             Catch ex As Exception
@@ -352,7 +352,7 @@ Public Class frmEquationComposerApplication
             End Try
         End If
 
-        If cboFontinfo.Checked Then
+        If chkFontinfo.Checked Then
             Try
                 ec.SetFontInfo(txtFontinfo.Text)
             Catch ex As Exception
@@ -370,7 +370,7 @@ Public Class frmEquationComposerApplication
             End Try
         End If
 
-        If cboFontencodingsdir.Checked Then
+        If chkFontencodingsdir.Checked Then
             Try
                 ec.SetFontEncodingsDir(txtFontencodingsdir.Text)
             Catch ex As Exception
@@ -437,16 +437,16 @@ Public Class frmEquationComposerApplication
             cboDPI.Text = ec.GetDPI()
             cboBasefont.Text = ec.GetBaseFont()
             txtFontconfig.Text = ec.GetFontConfig()
-            cboFontconfig.Checked = txtFontconfig.Text <> ""
+            chkFontconfig.Checked = txtFontconfig.Text <> ""
             txtFontinfo.Text = ec.GetFontInfo()
-            cboFontinfo.Checked = txtFontinfo.Text <> ""
+            chkFontinfo.Checked = txtFontinfo.Text <> ""
             txtFontencodingsdir.Text = ec.GetFontEncodingsDir()
-            cboFontencodingsdir.Checked = txtFontencodingsdir.Text <> ""
+            chkFontencodingsdir.Checked = txtFontencodingsdir.Text <> ""
             txtImagefolder.Text = ec.GetImageFolder()
             txtImagename.Text = ec.GetImageName()
             cboImagetype.SelectedItem = ec.GetImageType()
             txtLogfile.Text = ec.GetLogFile()
-            cboLogfile.Checked = txtLogfile.Text <> ""
+            chkLogfile.Checked = txtLogfile.Text <> ""
             cboVerbosity.SelectedItem = ec.GetVerbosity()
         Catch ex As Exception
             MsgBox("Problem getting equation composer parameters:" + Environment.NewLine + ec.GetLastMessage())
@@ -629,7 +629,7 @@ Public Class frmEquationComposerApplication
             Exit Sub
         End If
 
-        Dim fileName = OpenFileDialog1.FileName.ToString()
+        Dim fileName = OpenFileDialog1.FileName
         Dim mathML
         Dim reader As System.IO.StreamReader
         Try
@@ -705,19 +705,19 @@ Public Class frmEquationComposerApplication
         cboBackground.Text = "#" & red & green & blue
     End Sub
 
-    Private Sub cboFontconfig_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboFontconfig.CheckedChanged
-        txtFontconfig.Enabled = cboFontconfig.Checked
+    Private Sub chkFontconfig_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFontconfig.CheckedChanged
+        txtFontconfig.Enabled = chkFontconfig.Checked
     End Sub
 
-    Private Sub cboFontinfo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboFontinfo.CheckedChanged
-        txtFontinfo.Enabled = cboFontinfo.Checked
+    Private Sub chkFontinfo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFontinfo.CheckedChanged
+        txtFontinfo.Enabled = chkFontinfo.Checked
     End Sub
 
-    Private Sub cboFontencodingsdir_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboFontencodingsdir.CheckedChanged
-        txtFontencodingsdir.Enabled = cboFontencodingsdir.Checked
+    Private Sub chkFontencodingsdir_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFontencodingsdir.CheckedChanged
+        txtFontencodingsdir.Enabled = chkFontencodingsdir.Checked
     End Sub
 
-    Private Sub cboLogfile_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboLogfile.CheckedChanged
-        txtLogfile.Enabled = cboLogfile.Checked
+    Private Sub chkLogfile_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLogfile.CheckedChanged
+        txtLogfile.Enabled = chkLogfile.Checked
     End Sub
 End Class

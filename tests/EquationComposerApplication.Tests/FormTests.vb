@@ -196,7 +196,7 @@ Public Class FormTests
         form.cboBasefont.Text = "Arial"
         form.txtImagename.Text = "saved"
         form.cboImagetype.SelectedItem = "png"
-        form.cboLogfile.Checked = True
+        form.chkLogfile.Checked = True
         form.txtLogfile.Text = folder & "/log.txt"
         Click(form.cmdSaveOptions)
         Dim saved = OptionControls()
@@ -212,7 +212,7 @@ Public Class FormTests
         form.txtImagename.Text = "changed"
         form.cboImagetype.SelectedItem = "gif"
         form.cboVerbosity.SelectedItem = "debug"
-        form.cboLogfile.Checked = False
+        form.chkLogfile.Checked = False
         Click(form.cmdReadOptions)
         Assert.Equal(saved, OptionControls())
         Assert.Empty(boxes)
@@ -266,7 +266,7 @@ Public Class FormTests
         Dim fontFile = folder & "/fonts.conf"
         Dim logFile = folder & "/log.txt"
         File.WriteAllText(fontFile, "")
-        Dim pairs = {(form.cboFontconfig, form.txtFontconfig), (form.cboFontinfo, form.txtFontinfo), (form.cboFontencodingsdir, form.txtFontencodingsdir), (form.cboLogfile, form.txtLogfile)}
+        Dim pairs = {(form.chkFontconfig, form.txtFontconfig), (form.chkFontinfo, form.txtFontinfo), (form.chkFontencodingsdir, form.txtFontencodingsdir), (form.chkLogfile, form.txtLogfile)}
         For Each pair In pairs
             pair.Item1.Checked = True
             Assert.True(pair.Item2.Enabled)
